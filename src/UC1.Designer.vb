@@ -158,7 +158,6 @@ Partial Class UC1
         Me.frameEdit.TabIndex = 7
         Me.frameEdit.TabStop = False
         Me.frameEdit.Text = "Edit"
-        Me.frameEdit.Visible = False
         '
         'cmdEdit
         '

@@ -197,6 +197,9 @@ Error_Handler:
 
     Private Sub cmdEdit_Click(sender As Object, e As EventArgs) Handles cmdEdit.Click
         On Error GoTo Error_Handler
+        Dim theForm As New frmEditList
+        theForm.OutlookApplication = m_host.OutlookApplication
+        theForm.ShowDialog()
 
         Exit Sub
 Error_Handler:

@@ -124,6 +124,8 @@ lError:
         ' cmdSave.Enabled serves as the unsaved-changes flag. Load clears it and a delete sets it.
         If cmdSave.Enabled Then
             Dim response As MsgBoxResult = MsgBox("There are unsaved changes.  Do you want to save them?", MsgBoxStyle.YesNoCancel, "Autocomplete Manager")
+            If response = MsgBoxResult.Yes Then cmdSave_Click(sender, e)
+            If response = MsgBoxResult.Cancel Then e.Cancel = True
         End If
     End Sub
 
@@ -207,6 +209,8 @@ lError:
     ''' </summary>
     Private Sub cmdSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSave.Click
         On Error GoTo lError
+        m_RDONickNames.Save()
+        cmdSave.Enabled = False
 
         Exit Sub
 
