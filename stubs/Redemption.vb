@@ -3,7 +3,6 @@
 ' SMTPAddress, Weight, AddressType, Address. The environment variable AUTOCOMPLETE_LIST_FILE gives its
 ' path, else AutocompleteManager/AutocompleteList.txt in the user's application-data folder.
 ' Deletions and additions reach the file only when the list is saved.
-Imports System.Runtime.InteropServices
 
 Namespace Redemption
 
