@@ -174,25 +174,26 @@ lError:
 
         Dim idx As Int32
         Dim nameEntry As Redemption.RDONickName
-        ' Only the row at RowSel is used. Column 2 holds the SMTP address, so entries are matched
-        ' by address rather than by position.
-        Dim RowVal As String = grdAutocompleteList.Item(grdAutocompleteList.RowSel, 2)
+        ' Only the row at RowSel is used. The grid may be sorted and entries may share an address,
+        ' so the entry is matched by all six cells of the row, as FillGrid wrote them.
+        Dim RowVal As String = grdAutocompleteList.Item(grdAutocompleteList.RowSel, 0)
+        For idx = 1 To 5
+            RowVal = RowVal & vbTab & grdAutocompleteList.Item(grdAutocompleteList.RowSel, idx)
+        Next
 
-        ' The walk runs from the highest index down and stops at the first match. If two entries
-        ' share an address, only the one with the highest index is deleted.
+        ' The walk runs from the highest index down and stops at the first match.
         For idx = m_RDONickNames.Count To 1 Step -1
             nameEntry = m_RDONickNames.Item(idx)
-            Dim SMTPAddress As String = nameEntry.SMTPAddress
+            Dim entry As String = nameEntry.Name & vbTab & nameEntry.DisplayAs & vbTab & nameEntry.SMTPAddress & vbTab & nameEntry.Weight & vbTab & nameEntry.AddressType & vbTab & nameEntry.Address
 
-            If SMTPAddress = RowVal Then
+            If entry = RowVal Then
                 nameEntry.Delete()
+                ' The grid row is removed only with its entry.
+                grdAutocompleteList.RemoveItem(grdAutocompleteList.RowSel)
                 cmdSave.Enabled = True
                 Exit For
             End If
         Next
-
-        ' The grid row is removed whether or not a matching entry was found in the collection.
-        grdAutocompleteList.RemoveItem(grdAutocompleteList.RowSel)
 
         cmdSave.Enabled = True
 

@@ -123,7 +123,7 @@ Namespace C1.Win.C1FlexGrid.Classic
         ''' <summary>The selected row, counted with the header row as 0.</summary>
         Public ReadOnly Property RowSel As Integer
             Get
-                Return CurrentCellAddress.Y + 1
+                Return If(SelectedRows.Count > 0, SelectedRows(0).Index, CurrentCellAddress.Y) + 1
             End Get
         End Property
 

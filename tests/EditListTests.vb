@@ -32,7 +32,7 @@ Public Class EditListTests
     End Sub
 
     <Fact>
-    Public Sub ClosingWithUnsavedChangesAsksAndCancelKeepsTheForm()
+    Public Sub ClosingWithUnsavedChangesAsksAndCancelKeepsTheFormAndYesSaves()
         WriteList("ann@corp.com", "bob@gmail.com")
         Dim stillOpen As Boolean
         Dim shown = ClickEdit(Sub(dialog)
@@ -42,9 +42,9 @@ Public Class EditListTests
                                   dialog.Close()
                               End Sub,
                               Reply(DialogResult.Cancel),
-                              Reply(DialogResult.No))
+                              Reply(DialogResult.Yes))
         Assert.True(stillOpen)
         Assert.Equal({"Autocomplete List", "Autocomplete Manager: There are unsaved changes.  Do you want to save them?", "Autocomplete Manager: There are unsaved changes.  Do you want to save them?"}, shown)
-        Assert.Equal({"ann@corp.com", "bob@gmail.com"}, ListedAddresses())
+        Assert.Equal({"bob@gmail.com"}, ListedAddresses())
     End Sub
 End Class
