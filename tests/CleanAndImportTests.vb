@@ -1,6 +1,6 @@
 Imports ElnetoShared.CYSUtil
 
-''' <summary>Jobs 6 and 7: Clean now and Import, on the profile's autocomplete-list file.</summary>
+''' <summary>Clean now and Import, on the profile's autocomplete-list file.</summary>
 Public Class CleanAndImportTests
     Inherits PageTest
 

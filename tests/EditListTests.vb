@@ -1,4 +1,4 @@
-''' <summary>Job 8: the page's Edit button opens frmEditList on the profile's autocomplete list.</summary>
+''' <summary>The page's Edit button opens frmEditList on the profile's autocomplete list.</summary>
 Public Class EditListTests
     Inherits PageTest
 

@@ -1,7 +1,7 @@
 Imports ElnetoShared.CYSUtil
 
-''' <summary>Jobs 1 to 5: the page's own options, as the host drives it.</summary>
-Public Class PageJobsTests
+''' <summary>The page's own options, as the host drives it.</summary>
+Public Class PageOptionsTests
     Inherits PageTest
 
     <Fact>
