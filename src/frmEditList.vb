@@ -141,7 +141,7 @@ lError:
 
         OlNamespace = m_olApp.GetNamespace("MAPI")
 
-        Dim rdoS As Redemption.RDOSession = CreateObject("RennoVel.SSRDOSession")
+        Dim rdoS As Redemption.RDOSession = CreateObject("SSOutlook.SSRDOSession")
         ' Sharing Outlook's MAPI object makes the session read the nicknames of the profile
         ' Outlook already has open.
         rdoS.MAPIOBJECT = OlNamespace.MAPIOBJECT

@@ -86,12 +86,3 @@ Namespace Redemption
     End Class
 
 End Namespace
-
-Namespace RennoVel
-
-    ''' <summary>The same session under the other name that the project creates it by.</summary>
-    Public Class SSRDOSession
-        Inherits Redemption.RDOSession
-    End Class
-
-End Namespace
