@@ -138,8 +138,6 @@ Error_Handler:
         Dim objOutlookApp As Outlook.Application
         Dim ns As Outlook.NameSpace
 
-        Dim showHelpForSelection As Boolean
-        showHelpForSelection = False
         Dim filePath As String
         ' Returns an empty value when the dialog is cancelled or fails. In that case nothing is
         ' saved or imported.
@@ -170,8 +168,6 @@ Error_Handler:
     ''' </summary>
     Private Function FetchSettingsFromNetworkLocation() As String
         On Error GoTo Error_Handler
-        Dim theStringBlock As String
-        theStringBlock = ""
         openFileDialogToImport.Multiselect = False
         openFileDialogToImport.FileName = "Outlook.NK2"
         openFileDialogToImport.DefaultExt = "NK2"
@@ -344,9 +340,7 @@ Error_Handler:
     ''' </summary>
     Private Sub RefreshErrorState()
         m_errorState = ""
-        Dim strDummy As String
-        strDummy = ""
-        HandleMouseMove(strDummy)
+        HandleMouseMove("")
     End Sub
 
     ''' <summary>
@@ -427,12 +421,7 @@ Error_Handler:
     ''' appears on keyboard or click entry.
     ''' </summary>
     Private Sub frameOptions_Enter(sender As Object, e As EventArgs) Handles frameOptions.Enter
-        Dim frameOptionsName As String
-        With frameOptions
-            frameOptionsName = .Name
-            HandleMouseMove(frameOptionsName)
-            .Name = frameOptionsName
-        End With
+        HandleMouseMove(frameOptions.Name)
     End Sub
 
     ''' <summary>
@@ -440,96 +429,59 @@ Error_Handler:
     ''' the same control.
     ''' </summary>
     Private Sub chkScheduleWanted_MouseMove(eventSender As Object, eventArgs As MouseEventArgs) Handles chkScheduleWanted.MouseMove
-        Dim chkScheduleWantedName As String
-        chkScheduleWantedName = chkScheduleWanted.Name
-        HandleMouseMove(chkScheduleWantedName)
+        HandleMouseMove(chkScheduleWanted.Name)
     End Sub
 
     Private Sub txtCleanEveryN_MouseMove(eventSender As Object, eventArgs As MouseEventArgs) Handles txtCleanEveryN.MouseMove
-        Dim txtCleanEveryNName As String
-        txtCleanEveryNName = txtCleanEveryN.Name
-        HandleMouseMove(txtCleanEveryNName)
+        HandleMouseMove(txtCleanEveryN.Name)
     End Sub
 
     Private Sub chkOnlyCleanExternalAddressesWanted_MouseMove(eventSender As Object, eventArgs As MouseEventArgs) Handles chkOnlyCleanExternalAddressesWanted.MouseMove
-        Dim chkOnlyCleanExternalAddressesWantedName As String
-        chkOnlyCleanExternalAddressesWantedName = chkOnlyCleanExternalAddressesWanted.Name
-        HandleMouseMove(chkOnlyCleanExternalAddressesWantedName)
+        HandleMouseMove(chkOnlyCleanExternalAddressesWanted.Name)
     End Sub
 
     Private Sub txtAllowableDomains_MouseMove(eventSender As Object, eventArgs As MouseEventArgs) Handles txtAllowableDomains.MouseMove
-        Dim txtAllowableDomainsName As String
-        txtAllowableDomainsName = txtAllowableDomains.Name
-        HandleMouseMove(txtAllowableDomainsName)
+        HandleMouseMove(txtAllowableDomains.Name)
     End Sub
 
     Private Sub chkAutomaticallyRemoveBouncesWanted_MouseMove(eventSender As Object, eventArgs As MouseEventArgs) Handles chkAutomaticallyRemoveBouncesWanted.MouseMove
-        Dim chkAutomaticallyRemoveBouncesWantedName As String
-        chkAutomaticallyRemoveBouncesWantedName = chkAutomaticallyRemoveBouncesWanted.Name
-        HandleMouseMove(chkAutomaticallyRemoveBouncesWantedName)
+        HandleMouseMove(chkAutomaticallyRemoveBouncesWanted.Name)
     End Sub
 
     Private Sub frameCleanNow_Enter(sender As Object, e As EventArgs) Handles frameCleanNow.Enter
-        Dim frameCleanNowName As String
-        With frameCleanNow
-            frameCleanNowName = .Name
-            HandleMouseMove(frameCleanNowName)
-            .Name = frameCleanNowName
-        End With
+        HandleMouseMove(frameCleanNow.Name)
     End Sub
 
     Private Sub lblCleanNow_MouseMove(eventSender As Object, eventArgs As MouseEventArgs) Handles lblCleanNow.MouseMove
-        Dim lblCleanNowName As String
-        lblCleanNowName = lblCleanNow.Name
-        HandleMouseMove(lblCleanNowName)
+        HandleMouseMove(lblCleanNow.Name)
     End Sub
 
     Private Sub cmdCleanNow_MouseMove(eventSender As Object, eventArgs As MouseEventArgs) Handles cmdCleanNow.MouseMove
-        Dim cmdCleanNowName As String
-        cmdCleanNowName = cmdCleanNow.Name
-        HandleMouseMove(cmdCleanNowName)
+        HandleMouseMove(cmdCleanNow.Name)
     End Sub
 
     Private Sub frameImport_Enter(sender As Object, e As EventArgs) Handles frameImport.Enter
-        Dim frameImportName As String
-        With frameImport
-            frameImportName = .Name
-            HandleMouseMove(frameImportName)
-            .Name = frameImportName
-        End With
+        HandleMouseMove(frameImport.Name)
     End Sub
 
     Private Sub lblImport_MouseMove(eventSender As Object, eventArgs As MouseEventArgs) Handles lblImport.MouseMove
-        Dim lblImportName As String
-        lblImportName = lblImport.Name
-        HandleMouseMove(lblImportName)
+        HandleMouseMove(lblImport.Name)
     End Sub
 
     Private Sub cmdImport_MouseMove(eventSender As Object, eventArgs As MouseEventArgs) Handles cmdImport.MouseMove
-        Dim cmdImportName As String
-        cmdImportName = cmdImport.Name
-        HandleMouseMove(cmdImportName)
+        HandleMouseMove(cmdImport.Name)
     End Sub
 
     Private Sub frameEdit_Enter(sender As Object, e As EventArgs) Handles frameEdit.Enter
-        Dim frameEditName As String
-        With frameEdit
-            frameEditName = .Name
-            HandleMouseMove(frameEditName)
-            .Name = frameEditName
-        End With
+        HandleMouseMove(frameEdit.Name)
     End Sub
 
     Private Sub lblEdit_MouseMove(eventSender As Object, eventArgs As MouseEventArgs) Handles lblEdit.MouseMove
-        Dim lblEditName As String
-        lblEditName = lblEdit.Name
-        HandleMouseMove(lblEditName)
+        HandleMouseMove(lblEdit.Name)
     End Sub
 
     Private Sub cmdEdit_MouseMove(eventSender As Object, eventArgs As MouseEventArgs) Handles cmdEdit.MouseMove
-        Dim cmdEditName As String
-        cmdEditName = cmdEdit.Name
-        HandleMouseMove(cmdEditName)
+        HandleMouseMove(cmdEdit.Name)
     End Sub
 
 #End Region
