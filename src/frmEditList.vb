@@ -68,6 +68,13 @@ Public Class frmEditList
     End Sub
 
     ''' <summary>
+    ''' An entry's six fields, tab-separated, in the grid's column order
+    ''' </summary>
+    Private Function EntryText(ByVal nameEntry As Redemption.RDONickName) As String
+        Return nameEntry.Name & vbTab & nameEntry.DisplayAs & vbTab & nameEntry.SMTPAddress & vbTab & nameEntry.Weight & vbTab & nameEntry.AddressType & vbTab & nameEntry.Address
+    End Function
+
+    ''' <summary>
     ''' Fills grid with the autocomplete entries
     ''' </summary>
     Private Sub FillGrid()
@@ -80,7 +87,7 @@ Public Class frmEditList
         For i = 1 To m_RDONickNames.Count
             nameEntry = m_RDONickNames.Item(i)
             Dim entry As String
-            entry = nameEntry.Name & vbTab & nameEntry.DisplayAs & vbTab & nameEntry.SMTPAddress & vbTab & nameEntry.Weight & vbTab & nameEntry.AddressType & vbTab & nameEntry.Address
+            entry = EntryText(nameEntry)
             grdAutocompleteList.AddItem(entry)
             nameEntry = Nothing
         Next
@@ -175,7 +182,7 @@ lError:
         Dim idx As Int32
         Dim nameEntry As Redemption.RDONickName
         ' Only the row at RowSel is used. The grid may be sorted and entries may share an address,
-        ' so the entry is matched by all six cells of the row, as FillGrid wrote them.
+        ' so the entry is matched by all six cells of the row, which FillGrid wrote from EntryText.
         Dim RowVal As String = grdAutocompleteList.Item(grdAutocompleteList.RowSel, 0)
         For idx = 1 To 5
             RowVal = RowVal & vbTab & grdAutocompleteList.Item(grdAutocompleteList.RowSel, idx)
@@ -184,7 +191,7 @@ lError:
         ' The walk runs from the highest index down and stops at the first match.
         For idx = m_RDONickNames.Count To 1 Step -1
             nameEntry = m_RDONickNames.Item(idx)
-            Dim entry As String = nameEntry.Name & vbTab & nameEntry.DisplayAs & vbTab & nameEntry.SMTPAddress & vbTab & nameEntry.Weight & vbTab & nameEntry.AddressType & vbTab & nameEntry.Address
+            Dim entry As String = EntryText(nameEntry)
 
             If entry = RowVal Then
                 nameEntry.Delete()
